@@ -114,9 +114,9 @@ Module modConst
     ''' ASCII control-code values, for example STX 2, ETX 3, ACK 6 and NAK 21.
     ''' </summary>
     Public Const SOH As Short = 1
-    Public Const STX As Short = 2
-    Public Const ETX As Short = 3
-    Public Const EOT As Short = 4
+    Public Const cSTX As Short = 2
+    Public Const cETX As Short = 3
+    Public Const cEOT As Short = 4
     Public Const ACK As Short = 6
     Public Const NAK As Short = 21
 
