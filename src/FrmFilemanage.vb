@@ -330,8 +330,9 @@ Public Class FrmFilemanage
 
     Private Sub PrtPreView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles prtPreView.Load
 
-        ' ToolStripのインスタンスを得る
-        Dim tool As ToolStrip = CType(Me.prtPreView.Controls(1), ToolStrip)
+        ' ToolStripのインスタンスを得る（ToolStripでない場合はプリンタ選択ボタンなし）
+        Dim tool As ToolStrip = TryCast(Me.prtPreView.Controls(1), ToolStrip)
+        If tool Is Nothing Then Exit Sub
         ' １つめのアイコンを格納
         Dim myIcon1 As Image = tool.Items(0).Image
 

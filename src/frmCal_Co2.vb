@@ -246,7 +246,7 @@ Public Class frmCal_Co2
                 DispMessage_Finish_CalData_FileSave()
             Case 1
                 DispMessage_Error_FileSave()
-            Case 2
+            Case 9
                 DispMessage_Cancel_FileSave()
         End Select
     End Sub

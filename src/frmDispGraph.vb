@@ -673,8 +673,9 @@ Public Class FrmDispGraph
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PrtPreview_Load(sender As Object, e As EventArgs) Handles prtPreview.Load
-        ' プレビューダイアログのツールバーを取得します
-        Dim prtToolStrip As ToolStrip = DirectCast(prtPreview.Controls(1), ToolStrip)
+        ' プレビューダイアログのツールバーを取得します（ToolStripでない場合はプリンタ選択ボタンなし）
+        Dim prtToolStrip As ToolStrip = TryCast(prtPreview.Controls(1), ToolStrip)
+        If prtToolStrip Is Nothing Then Exit Sub
 
         ' 印刷ボタンの画像を流用します
         Dim baseImage As Image = prtToolStrip.Items(0).Image
