@@ -151,7 +151,7 @@ Partial Class FrmDataInfo
         Me.lblComment.Name = "lblComment"
         Me.lblComment.Size = New System.Drawing.Size(300, 80)
         Me.lblComment.TabIndex = 11
-        Me.lblComment.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblComment.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'lblStartDateTimeTitle
         '

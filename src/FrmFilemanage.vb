@@ -330,9 +330,18 @@ Public Class FrmFilemanage
 
     Private Sub PrtPreView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles prtPreView.Load
 
-        ' ToolStripのインスタンスを得る（ToolStripでない場合はプリンタ選択ボタンなし）
+        ' ToolStripのインスタンスを得る（ToolStripでない場合は印刷ボタンをプリンタ選択にする）
         Dim tool As ToolStrip = TryCast(Me.prtPreView.Controls(1), ToolStrip)
-        If tool Is Nothing Then Exit Sub
+        If tool Is Nothing Then
+            ' ToolBarの場合は１つめの印刷ボタンでプリンタ選択（プレビューが残す印刷コントローラーでは印刷されないので標準に戻す）
+            Dim bar As ToolBar = TryCast(Me.prtPreView.Controls(0), ToolBar)
+            If bar IsNot Nothing Then AddHandler bar.ButtonClick, Sub(s, ev)
+                                                                     If ev.Button IsNot bar.Buttons(0) Then Exit Sub
+                                                                     prtFileDoc.PrintController = New Printing.StandardPrintController()
+                                                                     Print_Start(s, ev)
+                                                                 End Sub
+            Exit Sub
+        End If
         ' １つめのアイコンを格納
         Dim myIcon1 As Image = tool.Items(0).Image
 

@@ -673,9 +673,18 @@ Public Class FrmDispGraph
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub PrtPreview_Load(sender As Object, e As EventArgs) Handles prtPreview.Load
-        ' プレビューダイアログのツールバーを取得します（ToolStripでない場合はプリンタ選択ボタンなし）
+        ' プレビューダイアログのツールバーを取得します（ToolStripでない場合は印刷ボタンをプリンタ選択にする）
         Dim prtToolStrip As ToolStrip = TryCast(prtPreview.Controls(1), ToolStrip)
-        If prtToolStrip Is Nothing Then Exit Sub
+        If prtToolStrip Is Nothing Then
+            ' ToolBarの場合は１つめの印刷ボタンでプリンタ選択（プレビューが残す印刷コントローラーでは印刷されないので標準に戻す）
+            Dim bar As ToolBar = TryCast(prtPreview.Controls(0), ToolBar)
+            If bar IsNot Nothing Then AddHandler bar.ButtonClick, Sub(s, ev)
+                                                                     If ev.Button IsNot bar.Buttons(0) Then Exit Sub
+                                                                     prtDocChart.PrintController = New Printing.StandardPrintController()
+                                                                     Print_Start(s, ev)
+                                                                 End Sub
+            Exit Sub
+        End If
 
         ' 印刷ボタンの画像を流用します
         Dim baseImage As Image = prtToolStrip.Items(0).Image
