@@ -11,53 +11,35 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
 
     Public Enum ChartDashStyle
         NotSet
-        Dash
         DashDot
-        DashDotDot
-        Dot
         Solid
     End Enum
     Public Enum AxisEnabled
-        Auto
-        [True]
+        [True] = 1
         [False]
     End Enum
     Public Enum DateTimeIntervalType
         Auto
-        Number
-        Years
-        Months
-        Weeks
-        Days
-        Hours
-        Minutes
-        Seconds
+        Seconds = 8
     End Enum
     Public Enum BreakLineStyle
-        None
-        Straight
+        Straight = 1
     End Enum
     Public Enum StartFromZero
-        Auto
-        Yes
-        No
+        Yes = 1
     End Enum
     Public Enum ScrollBarButtonStyles
-        None
-        SmallScroll
+        SmallScroll = 1
     End Enum
     Public Enum ChartHatchStyle
-        None
-        DarkDownwardDiagonal
+        DarkDownwardDiagonal = 1
     End Enum
     Public Enum SeriesChartType
         Line = 3
         FastLine = 6
     End Enum
     Public Enum ChartValueType
-        Auto
-        [Double]
-        [Single]
+        [Single] = 2
         DateTime = 8
     End Enum
     Public Enum AxisType
@@ -65,8 +47,7 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Secondary
     End Enum
     Public Enum TextOrientation
-        Auto
-        Horizontal
+        Horizontal = 1
     End Enum
     Public Enum Docking
         Top
@@ -254,9 +235,6 @@ Namespace Global.System.Windows.Forms.DataVisualization.Charting
         Public Property XValue As Double
         Public Property YValues As Double()
 
-        Public Sub New()
-            YValues = New Double() {0}
-        End Sub
         Public Sub New(ByVal xValue As Double, ByVal yValue As Double)
             Me.XValue = xValue
             YValues = New Double() {yValue}
