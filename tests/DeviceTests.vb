@@ -137,7 +137,7 @@ Public Class DeviceTests
         OpenLink()
         Using form As New frmCal_Co2()
             Dim args() As Object = {0}
-            Assert.Equal(CInt(EnumCOMM_RESPONSE.COMM_RES_OK), form.GetType().GetMethod("Get_Co2", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, args))
+            Assert.Equal(CInt(EnumCOMM_RESPONSE.COMM_RES_OK), CallPrivate(form, "Get_Co2", args))
             Assert.Equal(612, args(0))
             Assert.Equal(EnumCOMM_RESPONSE.COMM_RES_OK, CallPrivate(form, "Send_Co2StdGas", 1500))
         End Using

@@ -6,8 +6,7 @@ Public Class RegistryTests
 
     <Fact>
     Public Sub InitRegistry_WritesVersionAndDefaults_ThenLoadsWithoutMessage()
-        If GetSetting("CS_DSP", "SYSTEM", "Version", "") <> "" Then DeleteSetting("CS_DSP")
-        Init_Registry()
+        FreshRegistry()
 
         Assert.Equal("0.01", GetSetting("CS_DSP", "SYSTEM", "Version"))
         Assert.Equal("1", GetSetting("CS_DSP", "SYSTEM", "LogInterval"))
