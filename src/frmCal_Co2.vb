@@ -27,7 +27,7 @@ Public Class frmCal_Co2
     Public Shared Property DefInstance() As frmCal_Co2
         Get
             ' A new form is built when none exists or the last one was disposed. OK and Cancel
-            ' both call Dispose, so each reopening starts with fresh sampling state.
+            ' close it and FrmMain disposes it, so each reopening starts with fresh sampling state.
             If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
                 m_InitializingDefInstance = True
                 m_vb6FormDefInstance = New frmCal_Co2()
@@ -273,7 +273,7 @@ Public Class frmCal_Co2
         Call Update_OperatorInfo()
 
         'メインフォームに戻る
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     '***************************************************************************
@@ -292,7 +292,7 @@ Public Class frmCal_Co2
         'メインフォームに戻る/
         '確認メッセージ
         If DispMessage_Query_CalcCo2_Cancel() = MsgBoxResult.Yes Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 
@@ -1069,7 +1069,7 @@ OnePoint_ManualSamplingProc_Exit:
                 Case DialogResult.OK
                     FilePath = DlgFileSave.FileName
                     'CSVファイル先頭にファイル名を追加
-                    FileName = FilePath.Split("\")
+                    FileName = FilePath.Split(IO.Path.DirectorySeparatorChar)
                     ' The file name line is added only to the on-screen text. FileSaveData is
                     ' written unchanged.
                     CalResult_Insert("ﾌｧｲﾙ名," & FileName(FileName.GetUpperBound(0)))
@@ -1085,7 +1085,7 @@ OnePoint_ManualSamplingProc_Exit:
                         ' gives DataSaveFolder "C:\Data\" and the name "x.csv".
                         DataSaveFolder = ""
                         For i = 0 To FileName.GetUpperBound(0) - 1
-                            DataSaveFolder = DataSaveFolder & FileName(i) & "\"
+                            DataSaveFolder = DataSaveFolder & FileName(i) & IO.Path.DirectorySeparatorChar
                         Next i
                         Call Reg_Save_DataSaveFolder()
                         ' Return codes: 0 means saved, 1 means the write threw, 9 means the dialog
