@@ -335,11 +335,19 @@ Public Class FrmFilemanage
         If tool Is Nothing Then
             ' ToolBarの場合は１つめの印刷ボタンでプリンタ選択（プレビューが残す印刷コントローラーでは印刷されないので標準に戻す）
             Dim bar As ToolBar = TryCast(Me.prtPreView.Controls(0), ToolBar)
-            If bar IsNot Nothing Then AddHandler bar.ButtonClick, Sub(s, ev)
-                                                                     If ev.Button IsNot bar.Buttons(0) Then Exit Sub
-                                                                     prtFileDoc.PrintController = New Printing.StandardPrintController()
-                                                                     Print_Start(s, ev)
-                                                                 End Sub
+            ' 再表示のたびにLoadが走るので、ハンドラは一度だけ追加する
+            Static barHooked As Boolean
+            If bar IsNot Nothing AndAlso Not barHooked Then
+                barHooked = True
+                AddHandler bar.ButtonClick, Sub(s, ev)
+                                                If ev.Button IsNot bar.Buttons(0) Then Exit Sub
+                                                ' 印刷後はプレビューの印刷コントローラーに戻す（次のプレビューが実際に印刷しないように）
+                                                Dim previewController As Printing.PrintController = prtFileDoc.PrintController
+                                                prtFileDoc.PrintController = New Printing.StandardPrintController()
+                                                Print_Start(s, ev)
+                                                prtFileDoc.PrintController = previewController
+                                            End Sub
+            End If
             Exit Sub
         End If
         ' １つめのアイコンを格納

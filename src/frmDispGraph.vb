@@ -678,11 +678,19 @@ Public Class FrmDispGraph
         If prtToolStrip Is Nothing Then
             ' ToolBarの場合は１つめの印刷ボタンでプリンタ選択（プレビューが残す印刷コントローラーでは印刷されないので標準に戻す）
             Dim bar As ToolBar = TryCast(prtPreview.Controls(0), ToolBar)
-            If bar IsNot Nothing Then AddHandler bar.ButtonClick, Sub(s, ev)
-                                                                     If ev.Button IsNot bar.Buttons(0) Then Exit Sub
-                                                                     prtDocChart.PrintController = New Printing.StandardPrintController()
-                                                                     Print_Start(s, ev)
-                                                                 End Sub
+            ' 再表示のたびにLoadが走るので、ハンドラは一度だけ追加する
+            Static barHooked As Boolean
+            If bar IsNot Nothing AndAlso Not barHooked Then
+                barHooked = True
+                AddHandler bar.ButtonClick, Sub(s, ev)
+                                                If ev.Button IsNot bar.Buttons(0) Then Exit Sub
+                                                ' 印刷後はプレビューの印刷コントローラーに戻す（次のプレビューが実際に印刷しないように）
+                                                Dim previewController As Printing.PrintController = prtDocChart.PrintController
+                                                prtDocChart.PrintController = New Printing.StandardPrintController()
+                                                Print_Start(s, ev)
+                                                prtDocChart.PrintController = previewController
+                                            End Sub
+            End If
             Exit Sub
         End If
 
@@ -742,6 +750,7 @@ Public Class FrmDispGraph
     Private Sub PrtDocChart_BeginPrint(sender As Object, e As Printing.PrintEventArgs) Handles prtDocChart.BeginPrint
         ' 印刷ジョブの初期化を行う
         Page = 0
+        AxisX_Min_Update()
     End Sub
 
     ''' <summary>

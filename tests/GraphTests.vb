@@ -88,6 +88,8 @@ Public Class GraphTests
             For Each job In {New With {.Range = PrintRange.AllPages, .From = 0, .To = 0, .Pages = 3},
                              New With {.Range = PrintRange.SomePages, .From = 2, .To = 3, .Pages = 2}}
                 CallPrivate(form, "PrtDocChart_BeginPrint", form.prtDocChart, New PrintEventArgs())
+                ' every job starts on the log's first window, not on the viewed page 2
+                Assert.Equal(LogFileInfo.LogFileData.StartDateTime.ToOADate(), form.Chart1.ChartAreas(0).AxisX.Minimum, 6)
                 Dim pages As Integer = 0
                 Dim args As PrintPageEventArgs
                 Do
