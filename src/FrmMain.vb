@@ -914,10 +914,9 @@ Cancel_SetClock:
         End If
 
         ' 情報表示以外は下記処理しない
-        LogFileSelect = ci
-
         ' ログファイルが存在する処理
         If ci <= PsInfo.LogFileCount Then
+            LogFileSelect = ci
 
             ' ログファイル情報非選択
             For ci = 1 To PsInfo.LogFileCount

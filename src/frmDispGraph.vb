@@ -70,6 +70,12 @@ Public Class FrmDispGraph
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub FrmDispGraph_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+        ' The info form is closed together with this form. It is disposed, since Mono ignores its
+        ' Close while this modal form is the active one.
+        If True = FrmDataInfo.Created Then
+            '測定情報を閉じる
+            FrmDataInfo.Dispose()
+        End If
 
     End Sub
 #Region "ボタンのクリック処理"
@@ -125,12 +131,6 @@ Public Class FrmDispGraph
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub BtnReturn_Click(sender As Object, e As EventArgs) Handles btnReturn.Click
-        ' The info form is closed together with this form when the user returns.
-        If True = FrmDataInfo.Created Then
-            '測定情報を閉じる
-            FrmDataInfo.Close()
-        End If
-
         '自分自身の画面を閉じる
         Me.Close()
 

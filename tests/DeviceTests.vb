@@ -48,6 +48,9 @@ Public Class DeviceTests
         Click(form, "BtnGetInfo_Click")
         Click(form, "LogDataFile_Click", form.LblStartDateTime_1)
         Assert.True(form.BtnGetLogData.Enabled)
+        ' an empty row keeps the held selection
+        Click(form, "LogDataFile_Click", form.LblLogFileNo_6)
+        Assert.Equal(1, Field(Of Integer)(form, "LogFileSelect"))
 
         Assert.Equal(EnumCOMM_RESPONSE.COMM_RES_OK, CallPrivate(form, "Get_LogData_Start"))
         Assert.Equal(3, MeasureData.Length)

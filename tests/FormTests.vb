@@ -37,11 +37,12 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub Version_ShowsProductNameAndVersion()
+    Public Sub Version_ShowsProductNameVersionAndCompany()
         Using form As New FrmAbout()
             form.Show()
             Assert.Equal("CS_DSP", form.lblProductName.Text)
             Assert.Equal("Version 1.00", form.lblVersion.Text)
+            Assert.Equal("ZALMERIX SCIENTIFIC TECHNOLOGY LTD.", form.lblCompanyName.Text)
         End Using
     End Sub
 
