@@ -263,6 +263,7 @@ Module Comm
                     rdt = ""
                     ret = modConst.EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     GetReceiveData = ret
+                    StopCommTimeoutTimer()
                     Exit Function
                 End If
             End If

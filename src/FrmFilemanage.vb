@@ -22,7 +22,13 @@ Public Class FrmFilemanage
         If lstDataFile.SelectedIndex = -1 Then Exit Sub
 
         'データファイル読み込み
-        If Get_LogData(FileList(lstDataFile.SelectedIndex)) = -1 Then Exit Sub
+        If Get_LogData(FileList(lstDataFile.SelectedIndex)) = -1 Then
+            btnFileDelete.Enabled = False
+            btnDispGraph.Enabled = False
+            btnPrint.Enabled = False
+            btnFileConvert.Enabled = False
+            Exit Sub
+        End If
 
         ' While the fields are being filled, this flag makes TxtConstructionName_TextChanged treat
         ' the text change as not being a user edit.
@@ -49,8 +55,7 @@ Public Class FrmFilemanage
         btnFileDelete.Enabled = True
         btnDispGraph.Enabled = True
         btnPrint.Enabled = True
-        ' The buttons are enabled only after Get_LogData succeeds. On -1 they stay as they were,
-        ' which is disabled after Disp_DataFileList.
+        ' The buttons are enabled only after Get_LogData succeeds. On -1 they are disabled above.
         btnFileConvert.Enabled = True
 
     End Sub
@@ -325,6 +330,7 @@ Public Class FrmFilemanage
         ' Everything is drawn on one page, and nothing checks whether y has gone past the bottom
         ' margin.
         e.HasMorePages = False
+        fnt.Dispose()
 
     End Sub
 

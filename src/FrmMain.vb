@@ -256,8 +256,8 @@ Public Class FrmMain
             GoTo Cancel_Set
         End If
 
-        ' RetryCount is not reset in this method, so earlier timeouts count toward the limit of 3.
-        ' Replies other than OK and timeout repeat the command without counting.
+        ' Every reply other than OK counts toward the limit of 3.
+        RetryCount = 0
         Do
             ' DoEvents
             Application.DoEvents()
@@ -266,7 +266,7 @@ Public Class FrmMain
             response = Comm_WST(PsInfo.LogInterval, PsInfo.K_Value, sMessage)
             Select Case response
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -404,6 +404,7 @@ Cancel_Set:
         End If
 
         ' --- システムソフトバージョン、ログファイル数、現在のロギング間隔、K値 読込 ---
+        RetryCount = 0
         Do
             ' DoEvents
             Application.DoEvents()
@@ -412,7 +413,7 @@ Cancel_Set:
             response = Comm_RID(sMessage)
             Select Case response
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -466,8 +467,8 @@ Cancel_Set:
 
             sMessage = ""
             ' Exit Do in the loop above does not skip this step, so the clock is read even after a
-            ' version read fails. If RetryCount already reached 3, the first timeout here ends
-            ' this loop.
+            ' version read fails. If RetryCount already reached 3, the first failed reply here
+            ' ends this loop.
             response = Comm_RCL(sMessage)
             Select Case response
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
@@ -484,7 +485,7 @@ Cancel_Set:
                     ' culture's date separator.
                     PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString("yyyy/MM/dd HH:mm:ss")
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -515,11 +516,11 @@ Cancel_Set:
                     response = Comm_RLF(i, sMessage)
                     Select Case response
 
-                        Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                        Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                             ' リトライ確認
                             RetryCount += 1S
                             If RetryCount >= 3 Then
-                                ' After three timeouts the file keeps its earlier values and the
+                                ' After three failed replies the file keeps its earlier values and
                                 ' next file is read.
                                 Exit Do
                             End If
@@ -632,6 +633,7 @@ Cancel_GetInfo:
         End If
 
         ' ログファイル消去
+        RetryCount = 0
         Do
             ' DoEvents
             Application.DoEvents()
@@ -641,7 +643,7 @@ Cancel_GetInfo:
             response = Comm_ELF(sMessage)
             Select Case response
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -741,6 +743,7 @@ Cancel_LogErase:
             GoTo Cancel_SetClock
         End If
 
+        RetryCount = 0
         Do
             ' DoEvents
             Application.DoEvents()
@@ -750,7 +753,7 @@ Cancel_LogErase:
             response = Comm_WCL(sMessage)
             Select Case response
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -796,7 +799,7 @@ Cancel_LogErase:
                     lSecond = CInt(istr(1).Substring(12, 2))
                     PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString("yyyy/MM/dd HH:mm:ss")
 
-                Case EnumCOMM_RESPONSE.COMM_RES_TIMEOUT
+                Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
                     If RetryCount >= 3 Then
@@ -1154,6 +1157,12 @@ Cancel_SetClock:
 
             .Visible = False
 
+            ' A stop click during the parse has cleared LogDataGetFlag: the download is cancelled.
+            If Not LogDataGetFlag Then
+                response = EnumCOMM_RESPONSE.COMM_RES_CANCEL
+                GoTo COMM_ERROR
+            End If
+
             ' データセットにエラーが起きた場合
             If response = EnumCOMM_RESPONSE.COMM_RES_CANCEL Then
                 Call DispMessage_Error_LogData()
@@ -1165,6 +1174,7 @@ Cancel_SetClock:
 
         ' USB開放
 COMM_ERROR:
+        TmrTick.Stop()
 
         ' Reached on every path, including after Get_LogData_ErrorStop already closed the device.
         Usb_DeviceClose()
@@ -1246,8 +1256,9 @@ COMM_ERROR:
 
             ' ログデータ数だけ繰り返す
             For ci = 0 To CInt(last / 3 - 1)
-                ' Lets the stop click and the progress timer run during a long parse.
+                ' Lets the stop click and the progress timer run during a long parse; a stop ends it.
                 Application.DoEvents()
+                If Not LogDataGetFlag Then Exit For
                 LogDataGetCount += 1
 
                 With MeasureData(ci)

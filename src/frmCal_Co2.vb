@@ -380,8 +380,8 @@ Public Class frmCal_Co2
         End If
 
         RetryCount = 0
-        ' -1 holds until a response decides the result. Only timeouts count toward the three-try
-        ' limit. EEPROM errors end the loop at once, and other codes repeat the send.
+        ' -1 holds until a response decides the result. Every reply other than OK counts toward the
+        ' three-try limit, and EEPROM errors end the loop at once.
         Set_Co2StdGas = -1
         Do
             Application.DoEvents()
@@ -397,7 +397,7 @@ Public Class frmCal_Co2
                     Exit Do
             End Select
 
-            If responseCode = EnumCOMM_RESPONSE.COMM_RES_TIMEOUT Then
+            If responseCode <> EnumCOMM_RESPONSE.COMM_RES_OK Then
                 RetryCount = RetryCount + 1
                 If RetryCount >= 3 Then
                     Exit Do
@@ -413,7 +413,7 @@ Public Class frmCal_Co2
 
         '処理が完了したことをメッセンジャーに通知するプロシージャを追加
         DispMessage_Finish_Co2StdGasSet(Set_Co2StdGas)
-        Call MyDispMessage(EnumMSGID.MSGID_FINISH_CAL_CO2)
+        If Set_Co2StdGas = 1 Then Call MyDispMessage(EnumMSGID.MSGID_FINISH_CAL_CO2)
 
         '終了した場合
         'USBデバイスクローズ

@@ -240,7 +240,7 @@ Partial Class FrmDispGraph
         ChartArea4.AxisX.Enabled = System.Windows.Forms.DataVisualization.Charting.AxisEnabled.[True]
         ChartArea4.AxisX.Interval = 120.0R
         ChartArea4.AxisX.IsMarksNextToAxis = False
-        ChartArea4.AxisX.LabelStyle.Format = "dd日 HH:MM:ss"
+        ChartArea4.AxisX.LabelStyle.Format = "dd日 HH:mm:ss"
         ChartArea4.AxisX.LabelStyle.Interval = 0.0R
         ChartArea4.AxisX.LabelStyle.IntervalOffset = 0.0R
         ChartArea4.AxisX.LabelStyle.IntervalOffsetType = System.Windows.Forms.DataVisualization.Charting.DateTimeIntervalType.Auto

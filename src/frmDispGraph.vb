@@ -786,6 +786,7 @@ Public Class FrmDispGraph
         ' height.
         textHeight = e.MarginBounds.Top + e.MarginBounds.Height + e.Graphics.MeasureString(str, printFont).Height
         e.Graphics.DrawString(str, printFont, Brushes.Black, textWidth, textHeight)
+        printFont.Dispose()
 
         If e.PageSettings.PrinterSettings.PrintRange = Drawing.Printing.PrintRange.SomePages Then
             ' ToPage is one-based, so ToPage - 1 is the last zero-based page to print.

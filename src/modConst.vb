@@ -132,8 +132,8 @@ Module modConst
     Public Const COMM_LOG_DATA_RECEIVE_TIMEOUT As Integer = 3000   '受信時・ログデータ受信のタイムアウト　3sec
 
     ''' <summary>
-    ''' Zero is success; codes 1 to 9 carry the NAK reasons marked below, and -1 to -3 cover cancel,
-    ''' timeout and erase failure.
+    ''' Zero is success; codes 1 to 9 carry the NAK reasons marked below, and -1 to -4 cover cancel,
+    ''' timeout, erase failure and I/O failure.
     ''' </summary>
     Public Enum EnumCOMM_RESPONSE
         COMM_RES_OK = 0                     '正常　ACK, NAK
@@ -147,7 +147,7 @@ Module modConst
         COMM_RES_CANCEL = -1                '異常 キャンセル
         COMM_RES_TIMEOUT = -2               '異常 レスポンスタイムアウト
         COMM_RES_ERASE_NG = -3              '異常 ログデータ消去失敗
-        COMM_RES_IO_ERROR = 4               '異常 通信I/O失敗
+        COMM_RES_IO_ERROR = -4              '異常 通信I/O失敗
     End Enum
 
     Public Const MSG_BLANK As String = ""

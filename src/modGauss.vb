@@ -70,7 +70,7 @@ Module modGauss
 
         k = 1
         e = 0.0000001 '正則の有無を判定するパラメータ
-        For i = 1 To m
+        For i = 1 To m + 1
             If k = 1 Then
 
                 '絶対値の最大値を求める
@@ -84,8 +84,9 @@ Module modGauss
                     End If
                 Next l
 
-                ' If the largest pivot candidate in this column is below 1e-7, the matrix is
-                ' treated as singular; k = 0 skips all further elimination and back substitution.
+                ' If the largest pivot candidate in this column, the last one included, is below
+                ' 1e-7, the matrix is treated as singular; k = 0 skips all further elimination and
+                ' back substitution.
                 If d < e Then
 
                     '最大値が判定値未満:係数行列が正則でない

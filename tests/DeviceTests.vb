@@ -148,6 +148,16 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
+    Public Sub CalibrationFit_SolvesALine_AndRefusesEqualXs()
+        Dim coefs(1) As Single
+        Assert.True(Gauss(coefs, 3, 1, {0, 1, 2, 3}, {0, 3, 5, 7}))
+        Assert.Equal(2.0F, coefs(0), 4)
+        Assert.Equal(1.0F, coefs(1), 4)
+        ' every x the same: the last pivot is zero
+        Assert.False(Gauss(coefs, 3, 1, {0, 2, 2, 2}, {0, 1, 2, 3}))
+    End Sub
+
+    <Fact>
     Public Sub Receive_TimesOutWhenNothingWasSent()
         OpenLink()
         Dim reply As String = "x"
