@@ -16,94 +16,94 @@ Module Comm
     ' ###### Send Command ######
     Function Comm_RID(ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
         ' ----- Read Instrument Info -----
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_RID()
+        ret = Send_RID()
         ' The reply is awaited only when the send succeeded. Otherwise the send status is returned
         ' and rdt is left unchanged.
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (2)
-            a = GetReceiveData(rdt, 500)
+            ret = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
-        Comm_RID = a
+        Comm_RID = ret
     End Function
 
     Function Comm_RLF(ByVal Index As Integer, ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
         ' ----- Read Log File -----
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_RLF(Index)
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        ret = Send_RLF(Index)
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (3)
-            a = GetReceiveData(rdt, 500)
+            ret = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
-        Comm_RLF = a
+        Comm_RLF = ret
     End Function
 
     Function Comm_ELF(ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
         ' ----- Erase Log File -----
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_ELF()
+        ret = Send_ELF()
         ' Erase waits up to 10000 ms of silence, not the 500 ms used by the read commands.
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (3)
-            a = GetReceiveData(rdt, 10000)
+            ret = GetReceiveData(rdt, COMM_LOG_ERASE_TIMEOUT)
         End If
-        Comm_ELF = a
+        Comm_ELF = ret
     End Function
 
     Function Comm_RLG(ByVal LogFileNo As Integer, ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_RLG(LogFileNo)
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
-            a = GetReceiveData(rdt, 3000)
+        ret = Send_RLG(LogFileNo)
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+            ret = GetReceiveData(rdt, COMM_LOG_DATA_RECEIVE_TIMEOUT)
         End If
-        Comm_RLG = a
+        Comm_RLG = ret
     End Function
 
     Function Comm_RCL(ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_RCL()
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
-            a = GetReceiveData(rdt, 500)
+        ret = Send_RCL()
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+            ret = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
-        Comm_RCL = a
+        Comm_RCL = ret
     End Function
 
     Function Comm_WCL(ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_WCL()
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        ret = Send_WCL()
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (3)
-            a = GetReceiveData(rdt, 10000)
+            ret = GetReceiveData(rdt, 10000)
         End If
-        Comm_WCL = a
+        Comm_WCL = ret
     End Function
 
     Function Comm_WST(interval As Integer, ByVal k_value As Single, ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_WST(interval, k_value)
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        ret = Send_WST(interval, k_value)
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (3)
-            a = GetReceiveData(rdt, 500)
+            ret = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
-        Comm_WST = a
+        Comm_WST = ret
     End Function
 
     Function Comm_RMC(ByRef rdt As String) As modConst.EnumCOMM_RESPONSE
-        Dim a As modConst.EnumCOMM_RESPONSE
+        Dim ret As modConst.EnumCOMM_RESPONSE
         ' (1)
-        a = Send_RMC()
-        If a = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
+        ret = Send_RMC()
+        If ret = modConst.EnumCOMM_RESPONSE.COMM_RES_OK Then
             ' (3)
-            a = GetReceiveData(rdt, 500)
+            ret = GetReceiveData(rdt, COMM_RECEIVEDATA_TIMEOUT)
         End If
-        Comm_RMC = a
+        Comm_RMC = ret
     End Function
 
     ' ###### RID ######
