@@ -50,8 +50,8 @@ Public Class FrmMain
         ReDim PsInfo.LogFileInfo(10)                        ' ログファイル情報
 
         ' データフォルダ作成
-        If Not (System.IO.Directory.Exists("C:\CS_DSP\Data")) Then
-            MkDir("C:\CS_DSP\Data")
+        If Not (System.IO.Directory.Exists(DATA_SAVE_FOLDER)) Then
+            MkDir(DATA_SAVE_FOLDER)
         End If
 
         ' Fills the ten slots through index i - 1. A count of 0 makes Disp_DsInfo leave the end
@@ -245,7 +245,7 @@ Public Class FrmMain
         End If
 
         ' USBデバイスオープン
-        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0 Then
+        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0 Then
             Call DispMessage_Error_UsbDeviceNone()
             GoTo Cancel_Set
         End If
@@ -269,7 +269,7 @@ Public Class FrmMain
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -392,7 +392,7 @@ Cancel_Set:
         End If
 
         ' USBデバイスオープン
-        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0 Then
+        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0 Then
             Call DispMessage_Error_UsbDeviceNone()
             GoTo Cancel_GetInfo
         End If
@@ -416,7 +416,7 @@ Cancel_Set:
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -429,7 +429,7 @@ Cancel_Set:
                     If UBound(istr) = 5 Then
 
                         ' 機種確認
-                        If Trim(istr(5).Substring(0, "CS".Length)) = "CS" Then
+                        If Trim(istr(5).Substring(0, DEVICE_CHECK_CODE.Length)) = DEVICE_CHECK_CODE Then
 
                             ' ステータス確認（コマンドに使用していない）
                             nStatus = CInt(istr(0).Substring(1, 1))
@@ -483,12 +483,12 @@ Cancel_Set:
                     ' Field 1 holds a four-digit year followed by two digits each for month, day,
                     ' hour, minute and second. In the format string, "/" becomes the current
                     ' culture's date separator.
-                    PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString("yyyy/MM/dd HH:mm:ss")
+                    PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString(CLOCK_DATETIME_FORMAT)
 
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -519,7 +519,7 @@ Cancel_Set:
                         Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                             ' リトライ確認
                             RetryCount += 1S
-                            If RetryCount >= 3 Then
+                            If RetryCount >= RETRY_MAX Then
                                 ' After three failed replies the file keeps its earlier values and
                                 ' next file is read.
                                 Exit Do
@@ -621,7 +621,7 @@ Cancel_GetInfo:
         End If
 
         ' USBデバイスオープン
-        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0 Then
+        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0 Then
             Call DispMessage_Error_UsbDeviceNone()
             GoTo Cancel_LogErase
         End If
@@ -646,7 +646,7 @@ Cancel_GetInfo:
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -732,7 +732,7 @@ Cancel_LogErase:
         End If
 
         ' USBデバイスオープン
-        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0 Then
+        If Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0 Then
             Call DispMessage_Error_UsbDeviceNone()
             GoTo Cancel_SetClock
         End If
@@ -756,7 +756,7 @@ Cancel_LogErase:
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -797,12 +797,12 @@ Cancel_LogErase:
                     lHour = CInt(istr(1).Substring(8, 2))
                     lMinute = CInt(istr(1).Substring(10, 2))
                     lSecond = CInt(istr(1).Substring(12, 2))
-                    PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString("yyyy/MM/dd HH:mm:ss")
+                    PsInfo.Clock = (New Date(lYear, lMonth, lDay, lHour, lMinute, lSecond)).ToString(CLOCK_DATETIME_FORMAT)
 
                 Case Is <> EnumCOMM_RESPONSE.COMM_RES_OK
                     ' リトライ確認
                     RetryCount += 1S
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Call DispMessage_Error_NoResponse()
                         Exit Do
                     End If
@@ -860,15 +860,15 @@ Cancel_SetClock:
         If LogDataGetFlag = True Then
             ' 実行中
             Call Get_LogData_UserStop()
-            BtnGetLogData.Text = "取得開始"
+            BtnGetLogData.Text = LABEL_GET_LOGDATA_START
         Else
             ' The text change also swaps the image in BtnGetLogData_TextChanged.
-            BtnGetLogData.Text = "取得中止"
+            BtnGetLogData.Text = LABEL_GET_LOGDATA_STOP
             ' This call returns only when the download ends, fails or is stopped. FrmLogData opens
             ' only on an OK result.
             If Get_LogData_Start() = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 ' 成功
-                BtnGetLogData.Text = "取得開始"
+                BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                 BtnExit.Enabled = True
                 BtnUSB.Enabled = True
                 BtnVersion.Enabled = True
@@ -882,7 +882,7 @@ Cancel_SetClock:
 
             Else
                 ' 失敗
-                BtnGetLogData.Text = "取得開始"
+                BtnGetLogData.Text = LABEL_GET_LOGDATA_START
             End If
         End If
 
@@ -1021,16 +1021,16 @@ Cancel_SetClock:
         If PsInfo.Version <> "" Then
             LblLogFileCount.Text = PsInfo.LogFileCount.ToString
             LblLogInterval.Text = PsInfo.LogInterval.ToString
-            LblKvalue.Text = PsInfo.K_Value.ToString("0.00")
+            LblKvalue.Text = PsInfo.K_Value.ToString(K_VALUE_FORMAT)
             LblClock.Text = PsInfo.Clock
         End If
         ' Rows beyond LogFileCount are not touched and keep whatever Disp_DsInfo_Clear left.
         For ci = 1 To PsInfo.LogFileCount
             LblLogFileNo(CShort(ci)).Text = ci.ToString
             With PsInfo.LogFileInfo(ci - 1)
-                LblStartDateTime(CShort(ci)).Text = .LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+                LblStartDateTime(CShort(ci)).Text = .LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
                 If .LogFileData.LogDataCount > 0 Then
-                    LblEndDateTime(CShort(ci)).Text = .LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+                    LblEndDateTime(CShort(ci)).Text = .LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
                 Else
                     LblEndDateTime(CShort(ci)).Text = ""
                 End If
@@ -1071,7 +1071,7 @@ Cancel_SetClock:
         End If
 
         ' オーブン（COMM-01）
-        If (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0) Then
+        If (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0) Then
             ' デバイス未検出
             Call DispMessage_Error_UsbDeviceNone()
             response = EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
@@ -1107,14 +1107,14 @@ Cancel_SetClock:
                     ' リトライ不可能（エラー）
                     Call DispMessage_Error_CommTimeout()
                     Call Get_LogData_ErrorStop()
-                    BtnGetLogData.Text = "取得開始"
+                    BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                     GoTo COMM_ERROR
 
                 Case EnumCOMM_RESPONSE.COMM_RES_ERROR_NOTACCEPT
                     ' エラー発生
                     Call DispMessage_Error_CommIo()
                     Call Get_LogData_ErrorStop()
-                    BtnGetLogData.Text = "取得開始"
+                    BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                     GoTo COMM_ERROR
 
                 Case EnumCOMM_RESPONSE.COMM_RES_OK
@@ -1129,7 +1129,7 @@ Cancel_SetClock:
                             TmrTick.Stop()
                             .Visible = False
                             Call DispMessage_Error_GetLog()
-                            BtnGetLogData.Text = "取得開始"
+                            BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                             ' The device status 4 is cast into the enum. The caller only tests for
                             ' COMM_RES_OK, so any other value counts as failure.
                             response = CType(nStatus, EnumCOMM_RESPONSE)
@@ -1138,7 +1138,7 @@ Cancel_SetClock:
                 ' Statuses other than 0 and 4 fall through to data processing.
                 Case Else
                     Call Get_LogData_ErrorStop()
-                    BtnGetLogData.Text = "取得開始"
+                    BtnGetLogData.Text = LABEL_GET_LOGDATA_START
                     GoTo COMM_ERROR
             End Select
 
@@ -1213,7 +1213,7 @@ COMM_ERROR:
         Dim ret As Integer                  ' 受信処理結果
 
         ' 中止コードを送信し、中止フラグを立てる
-        Usb.Send(ChrW(&H15))
+        Usb.Send(ChrW(NAK))
         CommCancelFlag = True
 
         ' Revieve Flag
@@ -1441,9 +1441,9 @@ COMM_ERROR:
         ' These cases must match the exact texts that BtnGetLogData_Click and Get_LogData_Start
         ' assign. Any other text keeps the current image.
         Select Case BtnGetLogData.Text
-            Case "取得開始"
+            Case LABEL_GET_LOGDATA_START
                 BtnGetLogData.Image = My.Resources.imgStart
-            Case "取得中止"
+            Case LABEL_GET_LOGDATA_STOP
                 BtnGetLogData.Image = My.Resources.imgStop
             Case Else
                 ' 何もしない
