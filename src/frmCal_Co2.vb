@@ -361,11 +361,11 @@ Public Class frmCal_Co2
             'USBデバイスが無い(未接続)
             '「USB未接続です」表示
             Call DispMessage_Error_UsbDeviceNone()
-            GoTo SetPressCoefs_Exit
+            GoTo Set_Co2StdGas_Exit
         End If
 
         ' USBデバイスオープン
-        If (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") <> 0) Then
+        If (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) <> 0) Then
             Set_Co2StdGas = 0
             Exit Function
         End If
@@ -376,7 +376,7 @@ Public Class frmCal_Co2
                           enumUSB_CONFIG_DATA_BITS.DATA_8, _
                           enumUSB_CONFIG_STOP_BITS.STOP_1) <> 0) Then
             Set_Co2StdGas = 0
-            GoTo SetPressCoefs_Exit
+            GoTo Set_Co2StdGas_Exit
         End If
 
         RetryCount = 0
@@ -399,7 +399,7 @@ Public Class frmCal_Co2
 
             If responseCode <> EnumCOMM_RESPONSE.COMM_RES_OK Then
                 RetryCount = RetryCount + 1
-                If RetryCount >= 3 Then
+                If RetryCount >= RETRY_MAX Then
                     Exit Do
                 End If
             End If
@@ -417,7 +417,7 @@ Public Class frmCal_Co2
 
         '終了した場合
         'USBデバイスクローズ
-SetPressCoefs_Exit:
+Set_Co2StdGas_Exit:
         'USBデバイスが開いていないのにクローズを実行するとexceptionとなる
         Usb_DeviceClose()
     End Function
@@ -444,10 +444,9 @@ SetPressCoefs_Exit:
 
         If responseCode = EnumCOMM_RESPONSE.COMM_RES_OK Then
             Dim strValue As String = ""
-            Dim tw1 As Integer = 1000
-            ' This waits up to tw1 for the reply to the WCC command. A timeout here is returned to
-            ' Set_Co2StdGas, which retries.
-            responseCode = Comm.GetReceiveData(strValue, tw1)
+            ' This waits up to COMM_DATASAVE_RESPONSE_TIMEOUT for the reply to the WCC command. A
+            ' timeout here is returned to Set_Co2StdGas, which retries.
+            responseCode = Comm.GetReceiveData(strValue, COMM_DATASAVE_RESPONSE_TIMEOUT)
 
             If responseCode = EnumCOMM_RESPONSE.COMM_RES_OK Then
                 If Not strValue = "" Then
@@ -671,7 +670,7 @@ SetPressCoefs_Exit:
         ' Button_Disable does not touch BtnStartStop, which stays enabled and acts as the stop
         ' button while sampling runs.
         Button_Disable()
-        BtnStartStop.Text = "■測定停止"
+        BtnStartStop.Text = STR_STOP_BTN
         ' USBデバイス数の取得
         myUsbDeviceCount = Usb_GetDeviceCount()
         If (myUsbDeviceCount = 0) Then
@@ -682,7 +681,7 @@ SetPressCoefs_Exit:
         End If
 
         ' USBデバイスオープン(USBの番号は0から始まる)
-        If Not (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, "COMM-01") = 0) Then
+        If Not (Usb_DeviceOpen(enumUSB_OPENTYPE.USB_OPEN_DESCRIPTION, USB_DEVICE_NAME) = 0) Then
             GoTo OnePoint_ManualSamplingProc_Error
         End If
 
@@ -729,7 +728,7 @@ SetPressCoefs_Exit:
                     End If
                 Else
                     RetryCount = RetryCount + 1
-                    If RetryCount >= 3 Then
+                    If RetryCount >= RETRY_MAX Then
                         Exit Do
                     End If
                 End If
@@ -771,7 +770,7 @@ OnePoint_ManualSamplingProc_Exit:
         ' Button_Enable leaves BtnOK and BtnFileSave disabled; only BtnCalStdCo2Set_Click enables
         ' them.
         Call Button_Enable()
-        BtnStartStop.Text = "測定開始"
+        BtnStartStop.Text = STR_START_BTN
 
         'USBデバイスクローズ
         'USBデバイスが開いていないのにクローズを実行するとexceptionとなる
@@ -819,19 +818,19 @@ OnePoint_ManualSamplingProc_Exit:
         ' Ids not listed here leave the message text as it is.
         Select Case MsgId
             Case EnumMSGID.MSGID_BLANK
-                LblMessage.Text = ""
+                LblMessage.Text = MSG_BLANK
             Case EnumMSGID.MSGID_NO_SAMPLE
-                LblMessage.Text = "未サンプリング"
+                LblMessage.Text = MSG_NO_SAMPLE
             Case EnumMSGID.MSGID_EXEC_SAMPLE
-                LblMessage.Text = "サンプリング中"
+                LblMessage.Text = MSG_EXEC_SAMPLE
             Case EnumMSGID.MSGID_FINISH_SAMPLE
-                LblMessage.Text = "サンプリング終了"
+                LblMessage.Text = MSG_FINISH_SAMPLE
             Case EnumMSGID.MSGID_FINISH_CAL_CO2
-                LblMessage.Text = "CO2基準ガス濃度設定完了"
+                LblMessage.Text = MSG_FINISH_CAL_CO2
             Case EnumMSGID.MSGID_ERROR_COMM
-                LblMessage.Text = "通信エラー"
+                LblMessage.Text = MSG_ERROR_COMM
             Case EnumMSGID.MSGID_ERROR_CAL_CO2
-                LblMessage.Text = "CO2基準ガス濃度設定エラー"
+                LblMessage.Text = MSG_ERROR_CAL_CO2
         End Select
     End Sub
 
