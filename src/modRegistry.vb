@@ -7,9 +7,9 @@ Module modRegistry
     Dim value As String
 
     'レジストリバージョンを読み込む
-    value = GetSetting("CS_DSP", "SYSTEM", "Version", "")
+    value = GetSetting(APP_NAME, "SYSTEM", "Version", "")
     Select Case value
-      Case "0.01"
+      Case REGISTRY_VERSION
         '更新処理は不要
       Case ""
         'レジストリがないので初期作成
@@ -36,7 +36,7 @@ Module modRegistry
   ''' </summary>
   Public Sub Init_Registry()
     'バージョン書き込み
-    SaveSetting("CS_DSP", "SYSTEM", "Version", "0.01")
+    SaveSetting(APP_NAME, "SYSTEM", "Version", REGISTRY_VERSION)
 
     Reg_Init_OperatorInfo()
     Reg_Init_SaveFolder()
@@ -47,7 +47,7 @@ Module modRegistry
 
   Public Sub Reg_Load_SystemPassword()
     ' There is no default here, so a missing key yields "". Init_Registry never writes Pwd.
-    modData.SystemPassword = GetSetting("CS_DSP", "SYSTEM", "Pwd")
+    modData.SystemPassword = GetSetting(APP_NAME, "SYSTEM", "Pwd")
   End Sub
   Public Sub Reg_Init_OperatorInfo()
     Reg_Load_OperatorInfo()
@@ -60,13 +60,13 @@ Module modRegistry
 
     With modData.OperatorInfo
       ' 登録データ数
-      .OperatorRegCount = CShort(GetSetting("CS_DSP", "SYSTEM", "OperatorRegCount", "0"))
+      .OperatorRegCount = CShort(GetSetting(APP_NAME, "SYSTEM", "OperatorRegCount", "0"))
 
       .OperatorNames = New Microsoft.VisualBasic.Collection
       'n件読み込み
-      For i = 1 To CShort(.OperatorRegCount)
+      For i = 1 To .OperatorRegCount
         tempreg = "Operator" & i.ToString
-        str = GetSetting("CS_DSP", "SYSTEM", tempreg, "")
+        str = GetSetting(APP_NAME, "SYSTEM", tempreg, "")
         If str <> "" Then
           .OperatorNames.Add(str)
         Else
@@ -74,7 +74,7 @@ Module modRegistry
         End If
       Next i
       ' 前回実行時の最後に選択されたオペレータ
-      .LastOperator = GetSetting("CS_DSP", "SYSTEM", "LastOperator", "")
+      .LastOperator = GetSetting(APP_NAME, "SYSTEM", "LastOperator", "")
 
     End With
   End Sub
@@ -88,12 +88,12 @@ Module modRegistry
 
       For i = 1 To CShort(.OperatorNames.Count)
         tempreg = "Operator" & i.ToString
-        SaveSetting("CS_DSP", "SYSTEM", tempreg, .OperatorNames(i))
+        SaveSetting(APP_NAME, "SYSTEM", tempreg, .OperatorNames(i))
       Next i
 
-      SaveSetting("CS_DSP", "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
+      SaveSetting(APP_NAME, "SYSTEM", "OperatorRegCount", .OperatorRegCount.ToString)
 
-      SaveSetting("CS_DSP", "SYSTEM", "LastOperator", .LastOperator.ToString)
+      SaveSetting(APP_NAME, "SYSTEM", "LastOperator", .LastOperator.ToString)
 
     End With
   End Sub
@@ -102,22 +102,22 @@ Module modRegistry
     Reg_Save_DataSaveFolder()
   End Sub
   Public Sub Reg_Load_DataSaveFolder()
-    modData.DataSaveFolder = GetSetting("CS_DSP", "SYSTEM", "DataSaveFolder", "C:\CS_DSP\Data")
+    modData.DataSaveFolder = GetSetting(APP_NAME, "SYSTEM", "DataSaveFolder", DATA_SAVE_FOLDER)
   End Sub
   Public Sub Reg_Save_DataSaveFolder()
-    SaveSetting("CS_DSP", "SYSTEM", "DataSaveFolder", modData.DataSaveFolder)
+    SaveSetting(APP_NAME, "SYSTEM", "DataSaveFolder", modData.DataSaveFolder)
   End Sub
   Public Sub Reg_Init_Setup()
     Reg_Load_Setup()
     Reg_Save_Setup()
   End Sub
   Public Sub Reg_Load_Setup()
-    modData.PsInfo.LogInterval = CInt(GetSetting("CS_DSP", "SYSTEM", "LogInterval", "1"))
-    modData.PsInfo.K_Value = CSng(GetSetting("CS_DSP", "SYSTEM", "K_Value", "1.00"))
+    modData.PsInfo.LogInterval = CInt(GetSetting(APP_NAME, "SYSTEM", "LogInterval", "1"))
+    modData.PsInfo.K_Value = CSng(GetSetting(APP_NAME, "SYSTEM", "K_Value", "1.00"))
   End Sub
   Public Sub Reg_Save_Setup()
-    SaveSetting("CS_DSP", "SYSTEM", "LogInterval", CStr(modData.PsInfo.LogInterval))
-    SaveSetting("CS_DSP", "SYSTEM", "K_Value", CStr(modData.PsInfo.K_Value))
+    SaveSetting(APP_NAME, "SYSTEM", "LogInterval", CStr(modData.PsInfo.LogInterval))
+    SaveSetting(APP_NAME, "SYSTEM", "K_Value", CStr(modData.PsInfo.K_Value))
   End Sub
 
   Public Sub Reg_Init_Co2StdGas()
@@ -126,19 +126,13 @@ Module modRegistry
   End Sub
 
   Public Sub Reg_Load_Co2StdGas()
-    Dim tempreg As String
-
-    tempreg = "Co2StdGas"
     ' The current in-memory value is the default, so a missing key leaves Co2StdGas unchanged.
-    modData.SetData.Co2StdGas = CSng(GetSetting("CS_DSP", "SYSTEM", tempreg, modData.SetData.Co2StdGas.ToString))
+    modData.SetData.Co2StdGas = CSng(GetSetting(APP_NAME, "SYSTEM", "Co2StdGas", modData.SetData.Co2StdGas.ToString))
 
   End Sub
 
   Public Sub Reg_Save_Co2StdGas()
-    Dim tempreg As String
-
-    tempreg = "Co2StdGas"
-    SaveSetting("CS_DSP", "SYSTEM", tempreg, modData.SetData.Co2StdGas.ToString)
+    SaveSetting(APP_NAME, "SYSTEM", "Co2StdGas", modData.SetData.Co2StdGas.ToString)
 
   End Sub
 
