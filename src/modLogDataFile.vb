@@ -25,12 +25,12 @@ Module modLogDataFile
       sw.Write("," & LogFileInfo.Comment(i - 1))
     Next i
     sw.Write(vbCrLf)
-    sw.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-    sw.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+    sw.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT))
+    sw.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT))
     sw.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
     sw.WriteLine("データ数," & CStr(LogFileInfo.LogFileData.LogDataCount))
     For i = 1 To LogFileInfo.LogFileData.LogDataCount
-      sw.WriteLine("{0},{1},{2}", LogData(i - 1).Co2.ToString("0"), LogData(i - 1).Temp.ToString("0.0"), LogData(i - 1).Humi.ToString("0.0"))
+      sw.WriteLine("{0},{1},{2}", LogData(i - 1).Co2.ToString(CO2_FORMAT), LogData(i - 1).Temp.ToString(TEMP_FORMAT), LogData(i - 1).Humi.ToString(HUMI_FORMAT))
     Next i
 
     sw.Flush()
@@ -43,7 +43,7 @@ Module modLogDataFile
   ''' 10:02:00. This needs the start and interval lines to come before the rows.
   ''' </summary>
   Public Function Get_LogData(ByVal FileName As String) As Integer
-    Dim cults As System.Globalization.CultureInfo = _
+    Dim culture As System.Globalization.CultureInfo = _
                       New System.Globalization.CultureInfo("ja-JP")
     Dim StrBuffer() As String
     Dim StrSplit() As String
@@ -85,11 +85,11 @@ Module modLogDataFile
               Next j
 
             Case "記録開始日時"
-              LogFileInfo.LogFileData.StartDateTime = DateTime.Parse(StrSplit(1), cults, Globalization.DateTimeStyles.AssumeLocal)
+              LogFileInfo.LogFileData.StartDateTime = DateTime.Parse(StrSplit(1), culture, Globalization.DateTimeStyles.AssumeLocal)
               currDateTime = LogFileInfo.LogFileData.StartDateTime
 
             Case "記録終了日時"
-              LogFileInfo.LogFileData.EndDateTime = DateTime.Parse(StrSplit(1), cults, Globalization.DateTimeStyles.AssumeLocal)
+              LogFileInfo.LogFileData.EndDateTime = DateTime.Parse(StrSplit(1), culture, Globalization.DateTimeStyles.AssumeLocal)
 
             Case "記録間隔"
               LogFileInfo.LogFileData.LogInterval = CInt(StrSplit(1))
@@ -151,13 +151,13 @@ Module modLogDataFile
         sw.Write("," & LogFileInfo.Comment(i - 1))
       Next i
       sw.Write(vbCrLf)
-      sw.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
-      sw.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒"))
+      sw.WriteLine("記録開始日時," & LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT))
+      sw.WriteLine("記録終了日時," & LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT))
       sw.WriteLine("記録間隔," & LogFileInfo.LogFileData.LogInterval.ToString())
       sw.WriteLine()
       For i = 1 To LogFileInfo.LogFileData.LogDataCount
         Dim ldd As modUserType.MeasureData_t = LogData(i - 1)
-        sw.WriteLine(String.Format("{0},{1},{2},{3},{4},{5}", i.ToString(), ldd.MeasureDateTime.ToString("yyyy/MM/dd"), ldd.MeasureDateTime.ToString("HH:mm:ss"), ldd.Co2.ToString("0"), ldd.Temp.ToString("0.0"), ldd.Humi.ToString("0.0")))
+        sw.WriteLine(String.Format("{0},{1},{2},{3},{4},{5}", i.ToString(), ldd.MeasureDateTime.ToString(LOGDATA_DATE_FORMAT), ldd.MeasureDateTime.ToString(LOGDATA_TIME_FORMAT), ldd.Co2.ToString(CO2_FORMAT), ldd.Temp.ToString(TEMP_FORMAT), ldd.Humi.ToString(HUMI_FORMAT)))
       Next i
 
       sw.Flush()
