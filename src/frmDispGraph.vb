@@ -25,7 +25,7 @@ Public Class FrmDispGraph
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub FrmGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmDispGraph_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         FormLoadFlag = False
 
@@ -40,9 +40,9 @@ Public Class FrmDispGraph
         End Select
 
         lblFileName.Text = modData.LogFileInfo.FileName
-        lblStartDateTime.Text = modData.LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-        lblEndDateTime.Text = modData.LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-        lblLogInterval.Text = modData.LogFileInfo.LogFileData.LogInterval.ToString("#0") & "秒"
+        lblStartDateTime.Text = modData.LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+        lblEndDateTime.Text = modData.LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+        lblLogInterval.Text = modData.LogFileInfo.LogFileData.LogInterval.ToString(LOG_INTERVAL_FORMAT) & "秒"
 
         ' Built before Init_Graph, which binds the chart to table 0 of this data set.
         modData.Graph_DataSet = GetData()
@@ -295,7 +295,7 @@ Public Class FrmDispGraph
                 .LabelStyle.IntervalType = DataVisualization.Charting.DateTimeIntervalType.Auto
                 .LabelStyle.IntervalOffset = 0
                 .LabelStyle.IntervalOffsetType = DataVisualization.Charting.DateTimeIntervalType.Auto
-                .LabelStyle.Format = "dd日HH:mm:ss"
+                .LabelStyle.Format = GRAPH_DATETIME_FORMAT
             End With
 
             With .ChartAreas(0).AxisY
@@ -431,7 +431,7 @@ Public Class FrmDispGraph
 
     End Function
 
-    Private Sub CboDustAxis_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCo2Axis.SelectedIndexChanged
+    Private Sub CboCo2Axis_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboCo2Axis.SelectedIndexChanged
 
         Dim tmpMax As Double
         Dim tmpBase As Double
