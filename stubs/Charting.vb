@@ -1,5 +1,5 @@
 ' STAND-IN: not the framework's chart control. Mono's System.Windows.Forms.DataVisualization lacks
-' most of what the graph window uses, so this plain replacement gives frmDispGraph the types and
+' most of what the graph window uses, so this plain replacement gives FrmDispGraph the types and
 ' members it calls and draws the chart simply: the plot's border, the X grid and time labels, the
 ' labels of the Y and Y2 axes, the titles, the legend and each bound series as a line.
 Imports System.Collections.ObjectModel
