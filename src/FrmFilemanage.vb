@@ -37,8 +37,8 @@ Public Class FrmFilemanage
         With LogFileInfo
 
             .FileName = System.IO.Path.GetFileName(FileList(lstDataFile.SelectedIndex))
-            lblStartDateTime.Text = .LogFileData.StartDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
-            lblEndDateTime.Text = .LogFileData.EndDateTime.ToString("yyyy年MM月dd日 HH時mm分ss秒")
+            lblStartDateTime.Text = .LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
+            lblEndDateTime.Text = .LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
             lblMeasureLocation.Text = .MeasureLocation
             lblPerson.Text = .Person
             lblComment.Text = ""
@@ -110,7 +110,7 @@ Public Class FrmFilemanage
 
         ' When no .cs files exist, GetFiles returns an empty array and UBound is -1, so DataFile
         ' is empty and the list is cleared.
-        FileList = System.IO.Directory.GetFiles("C:\CS_DSP\Data", "*.cs")
+        FileList = System.IO.Directory.GetFiles(DATA_SAVE_FOLDER, "*" & DATA_FILE_EXT)
 
         ' DataFile is filled in the same order as FileList, so a list index is also a FileList
         ' index for reading and deleting.
@@ -137,7 +137,7 @@ Public Class FrmFilemanage
         lblFileDeleteTitle.Enabled = btnFileDelete.Enabled
     End Sub
 
-    Private Sub BtnFileSave_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFileConvert.EnabledChanged
+    Private Sub BtnFileConvert_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFileConvert.EnabledChanged
         lblFileConvertTitle.Enabled = btnFileConvert.Enabled
     End Sub
 
@@ -164,8 +164,8 @@ Public Class FrmFilemanage
         Dim fileName As String
 
         'CSVフォルダが存在しなければフォルダを作成する
-        If System.IO.Directory.Exists("C:\CS_DSP\Data\CSV") = False Then
-            MkDir("C:\CS_DSP\Data\CSV")
+        If System.IO.Directory.Exists(CSV_SAVE_FOLDER) = False Then
+            MkDir(CSV_SAVE_FOLDER)
         End If
 
         'ファイル名
@@ -174,10 +174,10 @@ Public Class FrmFilemanage
         'ファイル保存
         With dlgCSVFileSave
 
-            .InitialDirectory = "C:\CS_DSP\Data\CSV"
-            .DefaultExt = ".csv"
-            .FileName = fileName & ".csv"
-            .Filter = "カンマ区切りファイル(*.csv)|*.csv"
+            .InitialDirectory = CSV_SAVE_FOLDER
+            .DefaultExt = CSV_FILE_EXT
+            .FileName = fileName & CSV_FILE_EXT
+            .Filter = CSV_FILE_FILTER
             .CheckFileExists = False
             .OverwritePrompt = True
 
@@ -231,28 +231,28 @@ Public Class FrmFilemanage
         wordWidth = e.Graphics.MeasureString("備考　　　　：１２３４５６７８９０１２３４５６７８９０１２３", fnt).Width
 
         '工事名
-        lblText = "工事名　　　：" & LogFileInfo.ConstructionName
+        lblText = PRINT_TITLE_CONSTRUCTION_NAME & LogFileInfo.ConstructionName
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
         y += fnt.GetHeight(e.Graphics)
 
         '測定場所
-        lblText = "測定場所　　：" & LogFileInfo.MeasureLocation
+        lblText = PRINT_TITLE_MEASURE_LOCATION & LogFileInfo.MeasureLocation
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
         y += fnt.GetHeight(e.Graphics)
 
         '測定会社
-        lblText = "測定会社　　：" & LogFileInfo.MeasureCompany
+        lblText = PRINT_TITLE_MEASURE_COMPANY & LogFileInfo.MeasureCompany
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
         y += fnt.GetHeight(e.Graphics)
 
         '記録者
-        lblText = "記録者　　　：" & LogFileInfo.Person
+        lblText = PRINT_TITLE_PERSON & LogFileInfo.Person
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
 
         If LogFileInfo.Comment.Length = 0 Then
 
             y += fnt.GetHeight(e.Graphics)
-            lblText = "備考　　　　："
+            lblText = PRINT_TITLE_COMMENT
             e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
 
         Else
@@ -262,7 +262,7 @@ Public Class FrmFilemanage
                 y += fnt.GetHeight(e.Graphics)
 
                 If i = 0 Then
-                    lblText = "備考　　　　："
+                    lblText = PRINT_TITLE_COMMENT
                 Else
                     lblText = "　　　　　　　"
                 End If
@@ -314,17 +314,17 @@ Public Class FrmFilemanage
 
         '記録開始日時
         y += fnt.GetHeight(e.Graphics)
-        lblText = "記録開始日時：" & LogFileInfo.LogFileData.StartDateTime.ToString("yyyy年MM月dd日 " & "HH時mm分ss秒")
+        lblText = PRINT_TITLE_START_DATETIME & LogFileInfo.LogFileData.StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
 
         '記録終了日時
         y += fnt.GetHeight(e.Graphics)
-        lblText = "記録終了日時：" & LogFileInfo.LogFileData.EndDateTime.ToString("yyyy年MM月dd日 " & "HH時mm分ss秒")
+        lblText = PRINT_TITLE_END_DATETIME & LogFileInfo.LogFileData.EndDateTime.ToString(LOGFILE_DATETIME_FORMAT)
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
 
         '記録間隔
         y += fnt.GetHeight(e.Graphics)
-        lblText = "記録間隔　　：" & LogFileInfo.LogFileData.LogInterval.ToString & "秒"
+        lblText = PRINT_TITLE_LOG_INTERVAL & LogFileInfo.LogFileData.LogInterval.ToString & "秒"
         e.Graphics.DrawString(lblText, fnt, Brushes.Black, x, y)
 
         ' Everything is drawn on one page, and nothing checks whether y has gone past the bottom
@@ -361,7 +361,7 @@ Public Class FrmFilemanage
 
         ' ToolStripButtonを作成する
         ' 新しく追加するツールバーを作成
-        Dim btnTest As ToolStripButton = New ToolStripButton With {
+        Dim printerSelectButton As ToolStripButton = New ToolStripButton With {
             .DisplayStyle = ToolStripItemDisplayStyle.Image,
             .Image = myIcon1,
             .ImageTransparentColor = Color.Magenta,
@@ -373,10 +373,10 @@ Public Class FrmFilemanage
 
         ' Inserting at index 0 puts the new button where the removed print button was, so printing
         ' from the preview always goes through the printer-selection dialog.
-        tool.Items.Insert(0, btnTest)
+        tool.Items.Insert(0, printerSelectButton)
 
         'ToolStripButtonのクリック
-        AddHandler btnTest.Click, AddressOf Print_Start
+        AddHandler printerSelectButton.Click, AddressOf Print_Start
 
     End Sub
 
