@@ -119,15 +119,15 @@ Module UsbModule
   '   引数   : なし
   '   戻り値 : FTDI 社のUSB デバイス数
   '――――――――――――――――――――――――――――――――――――――
-  Public Function Usb_GetDeviceCount() As FTD2XX.FT_RESULT_t
+  Public Function Usb_GetDeviceCount() As Integer
     Dim Index As Integer
     Dim strBuffer As String
     strBuffer = vbNullChar
     FT_Result = FTD2XX.FT_GetNumberOfDevices(Index, strBuffer, &H80000000)
     If (FT_Result <> FTD2XX.FT_RESULT_t.FT_OK) Then
-      Return FTD2XX.FT_RESULT_t.FT_OK
+      Return 0
     End If
-    Return CType(Index, FTD2XX.FT_RESULT_t)
+    Return Index
   End Function
 
   '――――――――――――――――――――――――――――――――――――――
