@@ -38,7 +38,7 @@ Public NotInheritable Class FrmAbout
         Me.lblCompanyName.Text = My.Application.Info.CompanyName
     End Sub
 
-    Private Sub BtnOK_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub BtnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Me.Close()
     End Sub
 End Class

@@ -22,7 +22,7 @@ Public Class FrmLogData
         txtMeasureLocation.MaxLength = LIMIT_MEASURE_LOCATION_LENGTH
         txtMeasureCompany.MaxLength = LIMIT_MEASURE_COMPANY_LENGTH
         txtPerson.MaxLength = LIMIT_PERSON_LENGTH
-        txtComment.MaxLength = LIMIT_COMMECT_LENGTH
+        txtComment.MaxLength = LIMIT_COMMENT_LENGTH
 
         With LogFileInfo.LogFileData
             lblStartDateTime.Text = .StartDateTime.ToString(LOGFILE_DATETIME_FORMAT)

@@ -62,7 +62,7 @@ Module modConst
     Public Const LIMIT_MEASURE_LOCATION_LENGTH As Integer = 46
     Public Const LIMIT_MEASURE_COMPANY_LENGTH As Integer = 46
     Public Const LIMIT_PERSON_LENGTH As Integer = 46
-    Public Const LIMIT_COMMECT_LENGTH As Integer = 400
+    Public Const LIMIT_COMMENT_LENGTH As Integer = 400
 
     ''' <summary>
     ''' Full-width spaces pad every print title to six characters before the colon, so the values
